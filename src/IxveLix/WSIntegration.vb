@@ -642,4 +642,614 @@ Namespace IxveLix
         End Function
     End Class
 
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub GetListClaimCOLCompletedEventHandler(ByVal sender As Object, ByVal e As GetListClaimCOLCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class GetListClaimCOLCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        '''<remarks/>
+        Public ReadOnly Property Result() As Boolean
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Boolean)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property Dataset() As System.Data.DataSet
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),System.Data.DataSet)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property ErrMsg() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub GetListClaimRepairShopCompletedEventHandler(ByVal sender As Object, ByVal e As GetListClaimRepairShopCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class GetListClaimRepairShopCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        '''<remarks/>
+        Public ReadOnly Property Result() As Boolean
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Boolean)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property Dataset() As System.Data.DataSet
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),System.Data.DataSet)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property ErrMsg() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub GetListClaimSupplierCompletedEventHandler(ByVal sender As Object, ByVal e As GetListClaimSupplierCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class GetListClaimSupplierCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        '''<remarks/>
+        Public ReadOnly Property Result() As Boolean
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Boolean)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property Dataset() As System.Data.DataSet
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),System.Data.DataSet)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property ErrMsg() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub GetListClaimLocationCompletedEventHandler(ByVal sender As Object, ByVal e As GetListClaimLocationCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class GetListClaimLocationCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        '''<remarks/>
+        Public ReadOnly Property Result() As Boolean
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Boolean)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property Dataset() As System.Data.DataSet
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),System.Data.DataSet)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property ErrMsg() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub GetListClaimInspectorCompletedEventHandler(ByVal sender As Object, ByVal e As GetListClaimInspectorCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class GetListClaimInspectorCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        '''<remarks/>
+        Public ReadOnly Property Result() As Boolean
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Boolean)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property Dataset() As System.Data.DataSet
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),System.Data.DataSet)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property ErrMsg() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub GetClaimDataSetFormatCompletedEventHandler(ByVal sender As Object, ByVal e As GetClaimDataSetFormatCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class GetClaimDataSetFormatCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        '''<remarks/>
+        Public ReadOnly Property Result() As Boolean
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Boolean)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property DataHeader() As System.Data.DataSet
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),System.Data.DataSet)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property DataDetailJob() As System.Data.DataSet
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),System.Data.DataSet)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property DataDetailPart() As System.Data.DataSet
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(3),System.Data.DataSet)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property ErrMsg() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(4),String)
+            End Get
+        End Property
+    End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub ValidateClaimDataCompletedEventHandler(ByVal sender As Object, ByVal e As ValidateClaimDataCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class ValidateClaimDataCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        '''<remarks/>
+        Public ReadOnly Property Result() As Boolean
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Boolean)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property OutParam() As Object()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Object())
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property ErrMsg() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub UpdateClaimDataCompletedEventHandler(ByVal sender As Object, ByVal e As UpdateClaimDataCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class UpdateClaimDataCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        '''<remarks/>
+        Public ReadOnly Property Result() As Boolean
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Boolean)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property OutParam() As Object()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Object())
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property ErrMsg() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub GetClaimCNOCompletedEventHandler(ByVal sender As Object, ByVal e As GetClaimCNOCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class GetClaimCNOCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        '''<remarks/>
+        Public ReadOnly Property Result() As Boolean
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Boolean)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property OutParam() As Object()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Object())
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property ErrMsg() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub DropDeductibleCompletedEventHandler(ByVal sender As Object, ByVal e As DropDeductibleCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class DropDeductibleCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        '''<remarks/>
+        Public ReadOnly Property Result() As Boolean
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Boolean)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property ErrMsg() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),String)
+            End Get
+        End Property
+    End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub GetListDeductibleCompletedEventHandler(ByVal sender As Object, ByVal e As GetListDeductibleCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class GetListDeductibleCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        '''<remarks/>
+        Public ReadOnly Property Result() As Boolean
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Boolean)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property Dataset() As System.Data.DataSet
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),System.Data.DataSet)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property ErrMsg() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub GetAssetDataSetFormatCompletedEventHandler(ByVal sender As Object, ByVal e As GetAssetDataSetFormatCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class GetAssetDataSetFormatCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        '''<remarks/>
+        Public ReadOnly Property Result() As Boolean
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Boolean)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property DataSet() As System.Data.DataSet
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),System.Data.DataSet)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property ErrMsg() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub UpdateAssetDataCompletedEventHandler(ByVal sender As Object, ByVal e As UpdateAssetDataCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class UpdateAssetDataCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        '''<remarks/>
+        Public ReadOnly Property Result() As Boolean
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Boolean)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property OutParam() As Object()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Object())
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property ErrMsg() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub RegisterAssetDataCompletedEventHandler(ByVal sender As Object, ByVal e As RegisterAssetDataCompletedEventArgs)
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class RegisterAssetDataCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        '''<remarks/>
+        Public ReadOnly Property Result() As Boolean
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Boolean)
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property OutParam() As Object()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Object())
+            End Get
+        End Property
+
+        '''<remarks/>
+        Public ReadOnly Property ErrMsg() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+
 End Namespace
