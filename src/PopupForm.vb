@@ -18,6 +18,7 @@ Public Class PopupForm
 
         ' Add any initialization after the InitializeComponent() call.
         Me.Icon = My.Resources.TrayIcon
+        ServicePointManager.ServerCertificateValidationCallback = AddressOf CertificateValidationCallBack
 
     End Sub
 
