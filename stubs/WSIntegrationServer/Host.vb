@@ -50,8 +50,8 @@ Public Class Worker
     End Function
 
     Public Sub SetCredentials(ByVal user As String, ByVal password As String)
-        WSIntegration.User = user
-        WSIntegration.Password = password
+        WSIntegration.DbUserName = user
+        WSIntegration.DbUserPassword = password
     End Sub
 
     Public Function Process(ByVal verb As String, ByVal page As String, ByVal query As String, ByVal body As Byte(), ByVal contentType As String, ByVal soapAction As String,

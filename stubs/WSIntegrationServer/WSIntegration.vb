@@ -13,8 +13,8 @@ Imports System.Web.Services
 Public Class WSIntegration
     Inherits WebService
 
-    Public Shared User As String
-    Public Shared Password As String
+    Public Shared DbUserName As String
+    Public Shared DbUserPassword As String
 
     <WebMethod()>
     Public Function GetListClaimCOL(ByVal dbUser As String, ByVal dbPassword As String, ByVal InParam() As Object, ByRef Dataset As DataSet, ByRef ErrMsg As String) As Boolean
@@ -97,7 +97,7 @@ Public Class WSIntegration
     End Function
 
     Private Shared Function Allowed(ByVal dbUser As String, ByVal dbPassword As String, ByRef ErrMsg As String) As Boolean
-        If dbUser = User AndAlso dbPassword = Password Then
+        If dbUser = DbUserName AndAlso dbPassword = DbUserPassword Then
             ErrMsg = ""
             Return True
         End If
