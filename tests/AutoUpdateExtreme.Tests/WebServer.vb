@@ -31,6 +31,7 @@ Public Class WebServer
             Do
                 Dim context As HttpListenerContext = listener.GetContext()
                 Dim body As Byte() = Nothing
+                context.Response.KeepAlive = False ' a later server may take the same port
                 If Files.TryGetValue(context.Request.Url.AbsolutePath, body) Then
                     context.Response.OutputStream.Write(body, 0, body.Length)
                 Else
