@@ -26,16 +26,20 @@ Module Host
         Console.WriteLine("WSIntegration stand-in at http://localhost:" & port & "/WSIntegration.asmx")
         Do
             Dim context As HttpListenerContext = listener.GetContext()
-            Dim body As New MemoryStream()
-            context.Request.InputStream.CopyTo(body)
-            Dim status As Integer
-            Dim contentType As String = Nothing
-            Dim answer As Byte() = asp.Process(context.Request.HttpMethod, context.Request.Url.AbsolutePath.TrimStart("/"c), context.Request.Url.Query.TrimStart("?"c),
-                                               body.ToArray(), context.Request.ContentType, context.Request.Headers("SOAPAction"), status, contentType)
-            context.Response.StatusCode = status
-            context.Response.ContentType = contentType
-            context.Response.OutputStream.Write(answer, 0, answer.Length)
-            context.Response.Close()
+            Try
+                Dim body As New MemoryStream()
+                context.Request.InputStream.CopyTo(body)
+                Dim status As Integer
+                Dim contentType As String = Nothing
+                Dim answer As Byte() = asp.Process(context.Request.HttpMethod, context.Request.Url.AbsolutePath.TrimStart("/"c), context.Request.Url.Query.TrimStart("?"c),
+                                                   body.ToArray(), context.Request.ContentType, context.Request.Headers("SOAPAction"), status, contentType)
+                context.Response.StatusCode = status
+                context.Response.ContentType = contentType
+                context.Response.OutputStream.Write(answer, 0, answer.Length)
+                context.Response.Close()
+            Catch ex As IOException ' the caller hung up (CancelAsync): its request is given up
+                context.Response.Abort()
+            End Try
         Loop
     End Sub
 

@@ -106,6 +106,20 @@ Public Class WSIntegrationTests
     End Function
 
     <Fact>
+    Public Async Function CancelledCallCompletesAsCancelledAndTheNextCallIsAnswered() As Task
+        Dim completed As New TaskCompletionSource(Of GetAssetDataSetFormatCompletedEventArgs)()
+        AddHandler service.GetAssetDataSetFormatCompleted, Sub(sender, e) completed.SetResult(e)
+        Dim state As New Object()
+        service.GetAssetDataSetFormatAsync(SoapServer.User, SoapServer.Password, Nothing, Nothing, state)
+        service.CancelAsync(state)
+        Assert.True((Await completed.Task).Cancelled)
+
+        Dim dataset As DataSet = Nothing
+        Assert.True(service.GetListClaimCOL(SoapServer.User, SoapServer.Password, New Object() {"after"}, dataset, Nothing))
+        Assert.Equal("after", dataset.Tables(0).Rows(0)(0))
+    End Function
+
+    <Fact>
     Public Sub UrlDecidesDefaultCredentialsUntilTheyAreSetExplicitly()
         Dim automatic As New WSIntegration()
         Assert.True(automatic.UseDefaultCredentials)
