@@ -162,9 +162,9 @@ Public Class PopupForm
 
         Try
 
-            For Each p As Process In Process.GetProcesses
+            For Each p As Process In Process.GetProcessesByName("UpdateExtreme")
 
-                If p.ProcessName = "UpdateExtreme" Then p.Kill()
+                p.Kill()
 
             Next
 
