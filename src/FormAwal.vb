@@ -58,6 +58,8 @@ Public Class FormAwal
     ByVal lpWindowName As String) As Integer
     Dim tmr As Integer
     Dim tmrHitInfo As Integer
+    Dim jamCheck As String 'jam (yyyyMMddHH) terakhir Check dijalankan
+    Dim jamInfo As String 'jam (yyyyMMddHH) terakhir info diambil
     Private Declare Function SHFileOperation Lib "shell32.dll" _
     Alias "SHFileOperationA" _
     (ByRef lpFileOp As SHFILEOPSTRUCT) As Integer
@@ -88,15 +90,18 @@ Public Class FormAwal
         tmrHitInfo += 1
         Dim X As Integer = 3600
         Dim Jam() As String = {"09", "13", "15"}
-        If tmr = X * 6 Or Format(Now, "HH") = "09" Or Format(Now, "HH") = "13" Or Format(Now, "HH") = "16" Then
+        Dim jamNow As String = Format(Now, "yyyyMMddHH")
+        If tmr = X * 6 Or ((Format(Now, "HH") = "09" Or Format(Now, "HH") = "13" Or Format(Now, "HH") = "16") And jamCheck <> jamNow) Then
             tmr = 0
+            jamCheck = jamNow
             If System.IO.File.Exists(Application.StartupPath & "\extreme.exe") = True Then
                 Check()
             End If
         End If
 
-        If tmrHitInfo = 7200 Or Format(Now, "HH") = "09" Or Format(Now, "HH") = "13" Or Format(Now, "HH") = "16" Then
+        If tmrHitInfo = 7200 Or ((Format(Now, "HH") = "09" Or Format(Now, "HH") = "13" Or Format(Now, "HH") = "16") And jamInfo <> jamNow) Then
             tmrHitInfo = 0
+            jamInfo = jamNow
             Dim info As String = CheckInfo()
 
             If info <> "" Then

@@ -3,11 +3,13 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
 
-' A web server on 127.0.0.1 for the tests: serves the files it is given, 404 for anything else.
+' A web server on 127.0.0.1 for the tests: serves the files it is given, 404 for anything else,
+' and keeps the path of each request.
 Public Class WebServer
     Implements IDisposable
 
     Public ReadOnly Files As New Dictionary(Of String, Byte())
+    Public ReadOnly Requests As New List(Of String)
     Public ReadOnly Url As String
     Private ReadOnly listener As New HttpListener()
 
@@ -31,6 +33,7 @@ Public Class WebServer
             Do
                 Dim context As HttpListenerContext = listener.GetContext()
                 Dim body As Byte() = Nothing
+                Requests.Add(context.Request.Url.AbsolutePath)
                 context.Response.KeepAlive = False ' a later server may take the same port
                 If Files.TryGetValue(context.Request.Url.AbsolutePath, body) Then
                     context.Response.OutputStream.Write(body, 0, body.Length)
