@@ -64,11 +64,10 @@ Public Class PopupForm
             xmlNodeList = doc.DocumentElement.SelectNodes("/Update/" & LaunchApp.VerXML & "/Detail/Details")
 
 
-            If oClass.getExistVer(txtver.Text) = False Then
+            'dicatat hanya jika kedua file berhasil didownload, supaya gagal download diulang pada cek berikutnya
+            If oClass.getExistVer(txtver.Text) = False AndAlso download(LaunchApp.strFile) AndAlso downloadXml() Then
                 'save ke tabel lastUpdate dan descript
 
-                download(LaunchApp.strFile)
-                downloadXml()
                 ' simpan dl detail update
                 Dim strsql As String = "insert into lastUpdate(version,tglUpdate,jamUpdate,status) values('" & txtver.Text.Replace("'", "''") & "','" & txtlast.Text.Replace("'", "''") & "','" & txtjam.Text.Replace("'", "''") & "',0)"
                 oClass.execute(strsql)
@@ -136,11 +135,11 @@ Public Class PopupForm
         Return sslPolicyErrors = SslPolicyErrors.None
     End Function
 
-    Sub downloadXml()
+    Function downloadXml() As Boolean
 
+        Dim wC As New System.Net.WebClient
         Try
             Dim objProxy As New clsProxy
-            Dim wC As New System.Net.WebClient
 
             If objProxy.enabledProxy() Then
                 Dim proxy As New System.Net.WebProxy(objProxy.strProxyAddress)
@@ -149,16 +148,20 @@ Public Class PopupForm
 
 
             wC.DownloadFile(LaunchApp.strPathDown & "/UpdateExtreme.xml", Application.StartupPath & "\FileUpdate\UpdateExtreme.xml")
-            wC.Dispose()
             Threading.Thread.Sleep(100)
             Application.DoEvents()
+            Return True
         Catch ex As Exception
-
+            ClsDB.dumLog(ex.ToString)
+            Return False
+        Finally
+            wC.Dispose()
         End Try
-    End Sub
+    End Function
 
-    Sub download(ByVal strFileDownload)
+    Function download(ByVal strFileDownload) As Boolean
 
+        Dim wC As New System.Net.WebClient
 
         Try
 
@@ -169,7 +172,6 @@ Public Class PopupForm
             Next
 
             Dim objProxy As New clsProxy
-            Dim wC As New System.Net.WebClient
 
             If objProxy.enabledProxy() Then
                 Dim proxy As New System.Net.WebProxy(objProxy.strProxyAddress)
@@ -184,15 +186,19 @@ Public Class PopupForm
             End If
 
             wC.DownloadFile(LaunchApp.strPathDown & "/" & strFileDownload, strPath & strFileDownload)
-            wC.Dispose()
 
             Threading.Thread.Sleep(100)
             Application.DoEvents()
+            Return True
 
         Catch ex As Exception
+            ClsDB.dumLog(ex.ToString)
+            Return False
+        Finally
+            wC.Dispose()
         End Try
 
-    End Sub
+    End Function
 
     Private Sub UpdtNwButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdtNwButton.Click
         Timer1.Stop() 'Stop the Timer.

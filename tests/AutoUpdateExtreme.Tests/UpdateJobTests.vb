@@ -64,6 +64,12 @@ Public Class UpdateJobTests
     Public Sub ReadXmlDownloadsAndRecordsANewVersionOnce()
         LaunchApp.strXml = Feed
         LaunchApp.strFile = "UpdateExtreme.exe"
+        server.Files.Remove("/UpdateExtreme.exe")
+        Dim failed As New PopupForm()
+        failed.readXml()
+        Assert.Equal(0L, Db.Value("AutoUpdate.mdb", "SELECT COUNT(*) FROM lastUpdate")) ' so the next check downloads it again
+
+        server.Files("/UpdateExtreme.exe") = updater
         Dim popup As New PopupForm()
         popup.readXml()
 
