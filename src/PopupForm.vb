@@ -208,10 +208,10 @@ Public Class PopupForm
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Async Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.DialogResult = Windows.Forms.DialogResult.Abort 'On Popup form Click ignore or cancel button then dialogresult is Abort.
         Me.Close()
-        Threading.Thread.Sleep(10000)
+        Await Task.Delay(10000) 'tunggu tanpa menahan UI
         FormAwal.Timer1.Start()
     End Sub
 End Class

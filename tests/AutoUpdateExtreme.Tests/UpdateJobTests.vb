@@ -110,6 +110,43 @@ Public Class UpdateJobTests
         Assert.True(forms.FormAwal.Timer1.Enabled)
     End Sub
 
+    ' What is posted to it waits until the test runs it on its own thread, as the program's one UI thread
+    ' would. (Mono's WinForms context posts to the thread of its first control, which may be another test's.)
+    Private Class UiThreadQueue
+        Inherits Threading.SynchronizationContext
+        Public ReadOnly Posted As New Concurrent.BlockingCollection(Of Action)
+        Public Overrides Sub Post(ByVal d As Threading.SendOrPostCallback, ByVal state As Object)
+            Posted.Add(Sub() d(state))
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub CancelClosesThePopupAtOnceAndStartsTheChecksAgainTenSecondsLater()
+        LaunchApp.strXml = Feed
+        LaunchApp.strFile = "UpdateExtreme.exe"
+        Dim popup As PopupForm = forms.PopupForm
+        popup.Show()
+        Assert.False(forms.FormAwal.Timer1.Enabled)
+
+        Dim previous As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+        Dim ui As New UiThreadQueue()
+        Threading.SynchronizationContext.SetSynchronizationContext(ui)
+        Try
+            Dim clicked As Date = Date.Now
+            popup.Button1.PerformClick()
+            Assert.True(Date.Now - clicked < TimeSpan.FromSeconds(2))
+            Assert.True(popup.IsDisposed)
+            Dim work As Action = Nothing
+            Do While Not forms.FormAwal.Timer1.Enabled AndAlso ui.Posted.TryTake(work, 30000)
+                work()
+            Loop
+            Assert.True(forms.FormAwal.Timer1.Enabled)
+            Assert.True(Date.Now - clicked >= TimeSpan.FromSeconds(10))
+        Finally
+            Threading.SynchronizationContext.SetSynchronizationContext(previous)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub CheckInfoGivesTheAnnouncementOrNothingWhenTheServerIsDown()
         Assert.Equal("Maintenance tonight", forms.FormAwal.CheckInfo())
