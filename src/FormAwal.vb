@@ -133,6 +133,8 @@ Public Class FormAwal
             ClsDB.dumLog(ex.Message)
             ClsDB.dumLog(ex.ToString)
             ClsDB.dumLog("Checkinfo")
+        Finally
+            myWebRequest.Dispose()
         End Try
 
         Return info
@@ -148,6 +150,7 @@ Public Class FormAwal
         srty = CreateProcessA(0&, cmdLine, 0&, 0&, 1&, NORMAL_PRIORITY_CLASS, 0&, 0&, start, proc)
         srty = WaitForSingleObject(proc.hProcess, INFINITE)
         srty = CloseHandle(proc.hProcess)
+        srty = CloseHandle(proc.hThread)
     End Sub
 
     Sub Check()
@@ -186,6 +189,8 @@ Public Class FormAwal
             ClsDB.dumLog(ex.Message)
             ClsDB.dumLog(ex.ToString)
             ClsDB.dumLog("CheckXML")
+        Finally
+            myWebRequest.Dispose()
         End Try
 
     End Sub
@@ -202,6 +207,7 @@ Public Class FormAwal
         tmpKey = regKey
         regKey.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True) 'Open Registry Key
         regKey.SetValue(ApplicationName, ApplicationPath) 'Write value to Registry
+        regKey.Close()
         tmpKey = Nothing                                         'Release Registry objects
     End Sub
     Public Sub RemoveValue(ByVal ApplicationName As String)
@@ -210,6 +216,7 @@ Public Class FormAwal
         tmpKey = regKey
         regKey.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
         regKey.DeleteValue(ApplicationName, False)
+        regKey.Close()
         tmpKey = Nothing
     End Sub
 End Class

@@ -26,9 +26,10 @@ Public Class clsProxy
                 retStatus = objDataReader("useproxy").ToString
                 strProxyAddress = Trim(objDataReader("proxy").ToString & ":" & objDataReader("port").ToString)
             End If
-            closeConn()
         Catch ex As Exception
             writerorr("ERROR =>>" & ex.StackTrace & Environment.NewLine & " MESSAGE =>> " & ex.ToString)
+        Finally
+            closeConn()
         End Try
         Return retStatus
     End Function
