@@ -115,7 +115,6 @@ Public Class FormAwal
 
     Function CheckInfo() As String
 
-        Dim objDB As New ClsDB
         Dim myWebRequest As WebClient = New WebClient()
         Dim proxy As New clsProxy
         Dim info As String = ""
@@ -143,14 +142,14 @@ Public Class FormAwal
 
     Sub ExecCmd(ByRef cmdLine As String)
         Application.DoEvents()
-        Dim srty As Integer
+        Dim ret As Integer
         Dim proc As New PROCESS_INFORMATION
         Dim start As STARTUPINFO
         start.cb = Len(start)
-        srty = CreateProcessA(0&, cmdLine, 0&, 0&, 1&, NORMAL_PRIORITY_CLASS, 0&, 0&, start, proc)
-        srty = WaitForSingleObject(proc.hProcess, INFINITE)
-        srty = CloseHandle(proc.hProcess)
-        srty = CloseHandle(proc.hThread)
+        ret = CreateProcessA(0&, cmdLine, 0&, 0&, 1&, NORMAL_PRIORITY_CLASS, 0&, 0&, start, proc)
+        ret = WaitForSingleObject(proc.hProcess, INFINITE)
+        ret = CloseHandle(proc.hProcess)
+        ret = CloseHandle(proc.hThread)
     End Sub
 
     Sub Check()
@@ -202,21 +201,17 @@ Public Class FormAwal
     End Sub
 
     Public Sub RunAtStartup(ByVal ApplicationName As String, ByVal ApplicationPath As String)
-        Dim regKey As RegistryKey, tmpKey As RegistryKey         'Declare Registry objects
+        Dim regKey As RegistryKey         'Declare Registry object
         regKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run") 'Open Registry Key
-        tmpKey = regKey
         regKey.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True) 'Open Registry Key
         regKey.SetValue(ApplicationName, ApplicationPath) 'Write value to Registry
         regKey.Close()
-        tmpKey = Nothing                                         'Release Registry objects
     End Sub
     Public Sub RemoveValue(ByVal ApplicationName As String)
-        Dim regKey As RegistryKey, tmpKey As RegistryKey
+        Dim regKey As RegistryKey
         regKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
-        tmpKey = regKey
         regKey.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
         regKey.DeleteValue(ApplicationName, False)
         regKey.Close()
-        tmpKey = Nothing
     End Sub
 End Class
