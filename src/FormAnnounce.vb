@@ -24,7 +24,6 @@ Public Class FormAnnounce
     Function CheckInfo() As String
         Try
             Dim myWebRequest As WebClient = New WebClient()
-            Dim objDB As New ClsDB
             Dim proxy As New clsProxy
             Dim info As String = ""
 

@@ -24,8 +24,6 @@ Public Class PopupForm
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         tmrr = tmrr + 1  'menghitung iklan muncul
-        'How many times the ad popups.
-        tmrr = tmrr
 
         detikAwal = detikAwal - 1
         lblsecond.Text = detikAwal ' menampilkan countdown detik pada label
@@ -41,7 +39,6 @@ Public Class PopupForm
         'untuk membaca data dari xml pada local maupun server
         'data yang dibaca akan disimpan pada database lastUpdate dan databases DetailUpdate
 
-        Dim web As New System.Net.WebClient
         Dim doc As New System.Xml.XmlDocument
         Dim xmlNodeList As System.Xml.XmlNodeList
         Dim xmlNode As System.Xml.XmlNode
