@@ -27,14 +27,14 @@ Public Class clsProxy
                 strProxyAddress = Trim(objDataReader("proxy").ToString & ":" & objDataReader("port").ToString)
             End If
         Catch ex As Exception
-            writerorr("ERROR =>>" & ex.StackTrace & Environment.NewLine & " MESSAGE =>> " & ex.ToString)
+            writeError("ERROR =>>" & ex.StackTrace & Environment.NewLine & " MESSAGE =>> " & ex.ToString)
         Finally
             closeConn()
         End Try
         Return retStatus
     End Function
 
-    Public Sub writerorr(ByVal Contents As String)
+    Public Sub writeError(ByVal Contents As String)
         On Error Resume Next
         Dim filename As String = ""
         filename = appPath & "\errlog"
@@ -55,14 +55,14 @@ Public Class clsProxy
                 conn.Open()
             End If
         Catch ex As Exception
-            writerorr("ERROR =>>" & ex.StackTrace & Environment.NewLine & " MESSAGE =>> " & ex.ToString)
+            writeError("ERROR =>>" & ex.StackTrace & Environment.NewLine & " MESSAGE =>> " & ex.ToString)
         End Try
     End Sub
     Public Sub closeConn()
         Try
             conn.Close()
         Catch ex As Exception
-            writerorr("ERROR =>>" & ex.StackTrace & Environment.NewLine & " MESSAGE =>> " & ex.ToString)
+            writeError("ERROR =>>" & ex.StackTrace & Environment.NewLine & " MESSAGE =>> " & ex.ToString)
         End Try
     End Sub
 
